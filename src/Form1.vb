@@ -146,7 +146,7 @@ Public Class Form1
         ' The background is two images side by side, the second starting one pixel left of the
         ' middle.
         Saisie.DrawImage(ListeFondSaisie.Images(0), 0, 0)
-        Saisie.DrawImage(ListeFondSaisie.Images(1), PictureBox1.Width / 2 - 1, 0)
+        Saisie.DrawImage(ListeFondSaisie.Images(1), PictureBox1.Width \ 2 - 1, 0)
 
         LongueurTracé = 0
 

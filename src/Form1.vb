@@ -724,6 +724,8 @@ Public Class Form1
     
     Private Sub ListeNotes_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListeNotes.ItemActivate
         If NombreDeNotes > 0 Then
+            ' A new note left blank has no list item: it gives its place back, as in PB_Agenda_Click.
+            If FlagNouvelleNote Then NombreDeNotes -= 1 : FlagNouvelleNote = False
             EffaceNote()
             ' The list index is both the note index and the day offset from DebutNotes.
             PointeurNote = ListeNotes.SelectedIndices(0)

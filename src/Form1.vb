@@ -480,8 +480,9 @@ Public Class Form1
         End If
         Me.EmploiDuTempsTableAdapter.Update(Me.AgendaDataSet.EmploiDuTemps)
 
-        If PBTemp Is PictureBoxSelectionnée Then DessineSaisie()
         DessineJour(PBTemp, 2)
+        ' Drawn last so that LongueurTracé is left at the selected day's length, not the pasted one's.
+        DessineSaisie()
     End Sub
 
     Private Sub BoutonBleu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoutonBleu.Click
@@ -614,6 +615,8 @@ Public Class Form1
         MenuItem2.Text = "+ 10 jours"
         MenuItem1.Enabled = True
         MenuItem2.Enabled = True
+        ' dessinenote left LongueurTracé at the note's length: the selected day's is read again.
+        DessineSaisie()
     End Sub
 
     Private Sub PB_EcritureNote_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_EcritureNote.MouseDown

@@ -76,6 +76,24 @@ Public Class AgendaTests
     End Sub
 
     <Fact>
+    Public Sub LaLimite1990CompteLaLongueurDuJourChoisiApresLesNotesOuUnCollage()
+        Dim plein As String = Trait(255) & New String(Chr(160), 1986)
+        Ecrit(Tuple.Create(#1/1/1800#, plein), Tuple.Create(Today.AddDays(1), plein))
+        Using f As Form1 = Ouvre()
+            Clique(f.PB_Notes)
+            Clique(f.PB_Agenda)
+            Trace(f.PictureBox1, New Point(30, 20))
+            Assert.Equal(5, LigneEnBase(Today).longueur)
+            MenuContextuelSur(f, f.PictureBox3)
+            f.MenuItem3.PerformClick()
+            MenuContextuelSur(f, f.PictureBox4)
+            f.MenuItem5.PerformClick()
+            Trace(f.PictureBox1, New Point(30, 20))
+            Assert.Equal(10, LigneEnBase(Today).longueur)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ChoisirUnJourLeMontreDansLaZoneDEcriture()
         Ecrit(Tuple.Create(Today.AddDays(3), Trait(252)))
         Using f As Form1 = Ouvre()

@@ -57,11 +57,11 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.EmploiDuTempsTableAdapter.Fill(Me.AgendaDataSet.EmploiDuTemps)
         Dim PictureBox1Image As New Bitmap(Me.PictureBox1.Width, Me.PictureBox1.Height)
-        Dim PictureBox13Image As New Bitmap(Me.PB_EcritureNote.Width, Me.PB_EcritureNote.Height)
+        Dim PB_EcritureNoteImage As New Bitmap(Me.PB_EcritureNote.Width, Me.PB_EcritureNote.Height)
         Saisie = Graphics.FromImage(PictureBox1Image) 'pour le tracé
         PictureBox1.Image = PictureBox1Image
-        Note = Graphics.FromImage(PictureBox13Image) 'pour le tracé
-        PB_EcritureNote.Image = PictureBox13Image
+        Note = Graphics.FromImage(PB_EcritureNoteImage) 'pour le tracé
+        PB_EcritureNote.Image = PB_EcritureNoteImage
 
         Dim PictureBox2Image As New Bitmap(Me.PictureBox2.Width, Me.PictureBox2.Height)     ' création de l'image
         jour(0) = Graphics.FromImage(PictureBox2Image)                                      ' à la bonne taille
